@@ -75,7 +75,8 @@ Public Class WelcomeTests
     End Sub
 
     ' The built AutoEX.exe on an Xvfb display of the test's own, driven with xdotool. Ending the
-    ' display ends the program with it, also once the program has restarted itself.
+    ' display ends the program with it, also once the program has restarted itself; -noreset keeps
+    ' the display open to xdotool while the program restarts.
     Private Class Desktop
         Implements IDisposable
 
@@ -84,7 +85,7 @@ Public Class WelcomeTests
         Public ReadOnly Program As Process
 
         Public Sub New()
-            Server = Process.Start(New ProcessStartInfo("Xvfb", "-displayfd 1 -screen 0 1024x768x24") With {.UseShellExecute = False, .RedirectStandardOutput = True})
+            Server = Process.Start(New ProcessStartInfo("Xvfb", "-displayfd 1 -noreset -screen 0 1024x768x24") With {.UseShellExecute = False, .RedirectStandardOutput = True})
             Display = ":" & Server.StandardOutput.ReadLine()
             Dim ProgramInfo As New ProcessStartInfo("mono", New Uri(GetType(Welcome).Assembly.CodeBase).LocalPath) With {.UseShellExecute = False}
             ProgramInfo.EnvironmentVariables("DISPLAY") = Display
