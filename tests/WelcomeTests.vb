@@ -6,6 +6,12 @@ Imports Xunit
 
 Public Class WelcomeTests
 
+    ' Opens this process's connection to xvfb-run's display before a test starts processes of its
+    ' own: opened right after a test has ended its own display, it now and then failed.
+    Shared Sub New()
+        Application.DoEvents()
+    End Sub
+
     ' Pumps the window's messages, so that its timer ticks, until the condition holds or ten
     ' seconds have passed.
     Private Shared Sub WaitFor(ByVal Condition As Func(Of Boolean))
@@ -105,7 +111,7 @@ Public Class WelcomeTests
 
         ' Clicks the control whose text is Text, once it is shown.
         Public Sub Click(ByVal Text As String)
-            Dim Id As String = Run("search --sync --name ""^" & Text & "$""").Split(ControlChars.Lf)(0)
+            Dim Id As String = Run("search --sync --onlyvisible --name ""^" & Text & "$""").Split(ControlChars.Lf)(0)
             Run("mousemove --window " & Id & " 10 10 click 1")
         End Sub
 
