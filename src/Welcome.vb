@@ -16,23 +16,30 @@ Public Class Welcome
 
     Private Sub Start_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Start.Click
         Dim RegKey As RegistryKey = Nothing
-        ' Open correct hive for user/machine. 
-        If STCurrentUser.Checked = True Then
-            If SUTimeEveryTime.Checked = True Then
-                RegKey = Registry.CurrentUser.OpenSubKey("Software\Microsoft\Windows\CurrentVersion\Run", True)
-            ElseIf SUTimeOnce.Checked = True Then
-                RegKey = Registry.CurrentUser.OpenSubKey("Software\Microsoft\Windows\CurrentVersion\RunOnce", True)
+        Try
+            ' Open correct hive for user/machine, creating the key where it is missing.
+            If STCurrentUser.Checked = True Then
+                If SUTimeEveryTime.Checked = True Then
+                    RegKey = Registry.CurrentUser.CreateSubKey("Software\Microsoft\Windows\CurrentVersion\Run")
+                ElseIf SUTimeOnce.Checked = True Then
+                    RegKey = Registry.CurrentUser.CreateSubKey("Software\Microsoft\Windows\CurrentVersion\RunOnce")
+                End If
+            ElseIf STAllUsers.Checked = True Then
+                If SUTimeEveryTime.Checked = True Then
+                    RegKey = Registry.LocalMachine.CreateSubKey("Software\Microsoft\Windows\CurrentVersion\Run")
+                ElseIf SUTimeOnce.Checked = True Then
+                    RegKey = Registry.LocalMachine.CreateSubKey("Software\Microsoft\Windows\CurrentVersion\RunOnce")
+                End If
             End If
-        ElseIf STAllUsers.Checked = True Then
-            If SUTimeEveryTime.Checked = True Then
-                RegKey = Registry.LocalMachine.OpenSubKey("Software\Microsoft\Windows\CurrentVersion\Run", True)
-            ElseIf SUTimeOnce.Checked = True Then
-                RegKey = Registry.LocalMachine.OpenSubKey("Software\Microsoft\Windows\CurrentVersion\RunOnce", True)
-            End If
-        End If
-        ' The title is the value name, so an existing entry with the same title under this key is
-        ' replaced.
-        RegKey.SetValue(Me.ProgramTitle.Text, Me.ProgramPath.Text)
+            ' The title is the value name, so an existing entry with the same title under this key is
+            ' replaced.
+            RegKey.SetValue(Me.ProgramTitle.Text, Me.ProgramPath.Text)
+            RegKey.Close()
+        Catch ex As Exception When TypeOf ex Is UnauthorizedAccessException OrElse TypeOf ex Is System.Security.SecurityException
+            ' Without write access to the key, nothing is saved: say so and keep the form as it is.
+            MessageBox.Show("Could not add " + Me.ProgramTitle.Text + ": " + ex.Message)
+            Exit Sub
+        End Try
         Dim RunTime As String
         RunTime = ""
         Dim RunUser As String
@@ -120,7 +127,7 @@ Public Class Welcome
     End Sub
 
     Private Sub ProgramTitle_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ProgramTitle.TextChanged
-        If Me.StatusPicBox.Tag = "RedX" Or Me.StatusPicBox.Tag = "ProgressCircle" Or Me.ProgramTitle.Text = "" Then
+        If Me.StatusPicBox.Tag = "RedX" Or Me.StatusPicBox.Tag = "ProgressCircle" Or Me.ProgramTitle.Text = "" Or Me.ProgramPath.Text = "" Then
             Me.Start.Enabled = False
         Else
             Me.Start.Enabled = True

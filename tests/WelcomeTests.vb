@@ -149,6 +149,8 @@ Public Class WelcomeTests
         Dim Program As String = Path.Combine(Path.GetTempPath(), "AutoEXOnce" & Process.GetCurrentProcess().Id & ".sh")
         Dim Title As String = Path.GetFileNameWithoutExtension(Program)
         File.WriteAllText(Program, "")
+        ' The program creates the RunOnce key where it is missing.
+        Registry.CurrentUser.DeleteSubKeyTree("Software\Microsoft\Windows\CurrentVersion\RunOnce", False)
         Using Screen As New Desktop()
             Screen.Click("Once")
             Screen.Run("key Tab")
