@@ -74,8 +74,7 @@ Public Class Welcome
             ' With no product name, the file name is used instead, e.g. C:\Tools\app.exe gives
             ' "app".
             If Me.ProgramTitle.Text = "" Then
-                Dim ProgramInfoString As String = Path.GetFileNameWithoutExtension(SelectFile.FileName)
-                Me.ProgramTitle.Text = ProgramInfoString
+                Me.ProgramTitle.Text = Path.GetFileNameWithoutExtension(SelectFile.FileName)
             End If
             Me.Start.Enabled = True
         End If
@@ -114,8 +113,7 @@ Public Class Welcome
             Me.StatusPicBox.Tag = "CheckMark"
             Dim ProgramInfo As FileVersionInfo = FileVersionInfo.GetVersionInfo(Me.ProgramPath.Text)
             If ProgramInfo.ProductName = "" Then
-                Dim ProgramInfoString As String = Path.GetFileNameWithoutExtension(Me.ProgramPath.Text)
-                Me.ProgramTitle.Text = ProgramInfoString
+                Me.ProgramTitle.Text = Path.GetFileNameWithoutExtension(Me.ProgramPath.Text)
             Else
                 Me.ProgramTitle.Text = ProgramInfo.ProductName
             End If
